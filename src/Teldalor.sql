@@ -1,0 +1,8 @@
+CREATE TABLE UserProfile(UserNo INTEGER PRIMARY KEY, UserName TEXT, Gender INTEGER);
+CREATE TABLE MResult(UserNo INTEGER, MDate TEXT, MTime TEXT, PParasType INTEGER, PMeterSlotType INTEGER,
+                     PSys DOUBLE, PDia DOUBLE, PPulse DOUBLE);
+CREATE TABLE TargetRange(UserNo INTEGER, ParaNo INTEGER, HighValue DOUBLE, LowValue DOUBLE);
+INSERT INTO UserProfile VALUES(1, 'User', 0);
+INSERT INTO TargetRange VALUES(1, 9, 135, 90);
+INSERT INTO TargetRange VALUES(1, 10, 85, 60);
+INSERT INTO TargetRange VALUES(1, 11, 100, 60);
