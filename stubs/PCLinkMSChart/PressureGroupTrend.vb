@@ -71,8 +71,8 @@ Public MustInherit Class PressureGroupTrend
             Dim average As New PointPairList
             For g As Integer = 0 To labels.Length - 1
                 ' The text axis places points by their index, so an empty group keeps its place as missing.
-                Dim group As Integer = g
-                Dim values As List(Of Double) = (From d In Para1DataList Where groupOf(d) = group Select valueOf(d, i) * f).DefaultIfEmpty(PointPair.Missing).ToList
+                Dim group As Integer = g, item As Integer = i
+                Dim values As List(Of Double) = (From d In Para1DataList Where groupOf(d) = group Select valueOf(d, item) * f).DefaultIfEmpty(PointPair.Missing).ToList
                 hiLo.Add(g + 1, values.Max, values.Min)
                 average.Add(g + 1, values.Average)
             Next
