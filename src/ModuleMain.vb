@@ -36,7 +36,7 @@ Public Module ModuleMain
     ''' </summary>
     Public Sub openDatabase()
         If Not IO.File.Exists(sDBPath) Then
-            Using cn As New SqliteConnection("Data Source=" & sDBPath & ";Version=3")
+            Using cn As SqliteConnection = newConnection()
                 cn.Open()
                 Using cmd As New SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Teldalor.sql")), cn)
                     cmd.ExecuteNonQuery()
@@ -47,11 +47,18 @@ Public Module ModuleMain
     End Sub
 
     ''' <summary>
+    ''' A connection to the database at sDBPath, not yet open.
+    ''' </summary>
+    Friend Function newConnection() As SqliteConnection
+        Return New SqliteConnection("Data Source=" & sDBPath & ";Version=3")
+    End Function
+
+    ''' <summary>
     ''' Runs a query whose values @p0, @p1, ... are given in order.
     ''' </summary>
     Private Function getTable(ByVal sSQL As String, ByVal ParamArray aValue() As Object) As DataTable
         Dim dt As New DataTable
-        Using cn As New SqliteConnection("Data Source=" & sDBPath & ";Version=3")
+        Using cn As SqliteConnection = newConnection()
             Dim da As New SqliteDataAdapter(sSQL, cn)
             For i As Integer = 0 To aValue.Length - 1
                 da.SelectCommand.Parameters.AddWithValue("@p" & i, aValue(i))

@@ -99,6 +99,14 @@ Public MustInherit Class ChartBase
     End Function
 
     ''' <summary>
+    ''' What turns mmHg into the axis unit of value i: blood pressure in kPa is converted, pulse
+    ''' never.
+    ''' </summary>
+    Protected Shared Function unitFactor(ByVal unit As MPUnitEnum, ByVal i As Integer) As Double
+        Return If(i < 2 AndAlso unit = MPUnitEnum.kPa, 0.133322, 1)
+    End Function
+
+    ''' <summary>
     ''' Value i of a reading: 0 systolic, 1 diastolic, 2 pulse.
     ''' </summary>
     Protected Shared Function valueOf(ByVal d As BPData, ByVal i As Integer) As Double

@@ -60,13 +60,12 @@ Public MustInherit Class PressureGroupTrend
     ''' </summary>
     Public Sub ExeQuery(ByVal unit As MPUnitEnum, ByVal sUnit As String, ByVal showBPHiLo As Boolean, ByVal showBPTrend As Boolean,
                         ByVal sBPM As String, ByVal showPulseHiLo As Boolean, ByVal showPulseTrend As Boolean)
-        Dim fUnit As Double = If(unit = MPUnitEnum.kPa, 0.133322, 1)
         Dim labels() As String = groupLabels()
         GraphPane.XAxis.Type = AxisType.Text
         GraphPane.XAxis.Scale.TextLabels = labels
         GraphPane.XAxis.Scale.FontSpec.Size = 10
         For i As Integer = 0 To 2
-            Dim f As Double = If(i = 2, 1, fUnit)
+            Dim f As Double = unitFactor(unit, i)
             Dim hiLo As New PointPairList
             Dim average As New PointPairList
             For g As Integer = 0 To labels.Length - 1

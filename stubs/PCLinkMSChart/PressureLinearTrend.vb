@@ -35,18 +35,18 @@ Public Class PressureLinearTrend
     ''' </summary>
     Public Sub ExeQuery(ByVal dFrom As DateTime, ByVal dTo As DateTime, ByVal unit As MPUnitEnum, ByVal sUnit As String,
                         ByVal sBPM As String, ByVal showPulse As Boolean)
-        Dim fUnit As Double = If(unit = MPUnitEnum.kPa, 0.133322, 1)
         Dim iSlots As Integer = Math.Max(BPMaxRecordCountByDate, 1)
         For i As Integer = 0 To If(showPulse, 2, 1)
+            Dim f As Double = unitFactor(unit, i)
             Dim points As New PointPairList
             Dim dLast As Date = Date.MinValue
             Dim n As Integer = 0
             For Each d As BPData In BPDataList
                 n = If(d.MDateTime.Date = dLast, n + 1, 0)
                 dLast = d.MDateTime.Date
-                points.Add(XDate.DateTimeToXLDate(dLast) + (n + 0.5) / iSlots, valueOf(d, i) * If(i = 2, 1, fUnit))
+                points.Add(XDate.DateTimeToXLDate(dLast) + (n + 0.5) / iSlots, valueOf(d, i) * f)
             Next
-            addCurve(i, aLegend(i), points, If(i = 2, 1, fUnit), If(i = 2, sBPM, sUnit))
+            addCurve(i, aLegend(i), points, f, If(i = 2, sBPM, sUnit))
         Next
         With GraphPane.XAxis
             .Type = AxisType.Date

@@ -22,7 +22,7 @@ Public Class ChartScreenTests
     Private Function openScreen() As BPChartScatter
         sDBPath = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString & ".db")
         openDatabase()
-        Using cn As New SqliteConnection("Data Source=" & sDBPath & ";Version=3")
+        Using cn As SqliteConnection = newConnection()
             cn.Open()
             Call New SqliteCommand("INSERT INTO MResult VALUES " & sReadings, cn).ExecuteNonQuery()
         End Using
