@@ -130,8 +130,10 @@ Public Class BPChartScatter
         Dim fLegend_ay As Single = 0
         Call Legend_Convert_BP(fLegend_ax, fLegend_ay)
 
-        ' Removes the previous chart, so each query shows exactly one chart in the panel.
+        ' Removes and releases the previous chart, so each query shows exactly one chart in the panel.
+        Dim oldCharts_tmp As Control() = Me.panel1.Controls.Cast(Of Control).ToArray()
         Me.panel1.Controls.Clear()
+        Array.ForEach(oldCharts_tmp, Sub(c) c.Dispose())
         ' The combo's SelectedIndex is matched against ChartTypeEnum, so the combo items must stay
         ' in Day, Time, Week order. For any other index, including -1, no chart is added and the
         ' panel stays empty.
