@@ -81,7 +81,7 @@ Public Class BPChartScatter
         End If
         ' Index 0 of the time-range combo means no time filter. Otherwise only the time part of
         ' the two pickers is used.
-        If Convert.ToInt16(Me.BpDataCondition1.CB_TimeRange.SelectedIndex) <> 0 Then
+        If Me.BpDataCondition1.CB_TimeRange.SelectedIndex <> 0 Then
             sWhere &= " and MTime >= '" & DateTime2String_Time(BGFTime) & "' and MTime <= '" & DateTime2String_Time(BGTTime) & "'"
         End If
         ' Rows with PMeterSlotType 3 never reach any chart.
@@ -231,7 +231,7 @@ Public Class BPChartScatter
                 Para1LinearTrendScatter_tmp.setHiLoName(New String() {MainForm.Default.rm.GetString("Meter_display_low"),
                                                             MainForm.Default.rm.GetString("Meter_display_Hi")})
 
-                Para1LinearTrendScatter_tmp.setAxisTitle(Me.BpDataCondition1.BpChartGroupComboBox1.ComboBox1.Text.ToString, 0, 0, 0, 0,
+                Para1LinearTrendScatter_tmp.setAxisTitle(Me.BpDataCondition1.BpChartGroupComboBox1.ComboBox1.Text, 0, 0, 0, 0,
                                                          MainForm.Default.rm.GetString("BP") & " (" & getUnitString(My.Settings.Default.SBPUnit) & ")", 0, 0, 0, 0,
                                                          MainForm.Default.rm.GetString("UserProfile_Heartrate") & " (" & MainForm.Default.rm.GetString("BPM") & ")", 0, 0, 0, 0)
                 ' Only the Time chart sets TimeStyle.
@@ -307,7 +307,7 @@ Public Class BPChartScatter
                 Para1LinearTrendScatter_tmp.setHiLoName(New String() {MainForm.Default.rm.GetString("Meter_display_low"),
                                                             MainForm.Default.rm.GetString("Meter_display_Hi")})
 
-                Para1LinearTrendScatter_tmp.setAxisTitle(Me.BpDataCondition1.BpChartGroupComboBox1.ComboBox1.Text.ToString, 0, 0, 0, 0,
+                Para1LinearTrendScatter_tmp.setAxisTitle(Me.BpDataCondition1.BpChartGroupComboBox1.ComboBox1.Text, 0, 0, 0, 0,
                                                          MainForm.Default.rm.GetString("BP") & " (" & getUnitString(My.Settings.Default.SBPUnit) & ")", 0, 0, 0, 0,
                                                          MainForm.Default.rm.GetString("UserProfile_Heartrate") & " (" & MainForm.Default.rm.GetString("BPM") & ")", 0, 0, 0, 0)
                 Para1LinearTrendScatter_tmp.setShowAverage = MainForm.Default.rm.GetString("RAVG")
